@@ -1,0 +1,1 @@
+<%@ Application Inherits="Rss.MvcApplication" Language="C#" %>
