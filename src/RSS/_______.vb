@@ -1018,14 +1018,11 @@ Public Class メインフォーム
             End Try
 
             ReDim DatURL(2)
-            ' ListViewItem.ToString returns "ListViewItem: {text}". Splitting at "{" and then at
-            ' "}" yields the row text, so "ListViewItem: {News}" gives "News". Text containing "}"
-            ' is cut there.
-            DatURL = ListView2.Items(SortNumber).ToString.Split("{")
-            DatURL = DatURL(1).Split("}")
+            ' The row text is read from Text: ListViewItem.ToString is "ListViewItem: {News}" on
+            ' .NET but "ListViewItem: News" on Mono.
+            DatURL = {ListView2.Items(SortNumber).Text}
             ReDim bakURL(2)
-            bakURL = ListView2.Items(SortNumber - 1).ToString.Split("{")
-            bakURL = bakURL(1).Split("}")
+            bakURL = {ListView2.Items(SortNumber - 1).Text}
             ' The higher index is removed first so the lower index still points at the intended
             ' row; the lower insert goes first for the same reason.
             ListView2.Items.RemoveAt(SortNumber)
@@ -1071,11 +1068,9 @@ Public Class メインフォーム
             End Try
 
             ReDim DatURL(2)
-            DatURL = ListView2.Items(SortNumber).ToString.Split("{")
-            DatURL = DatURL(1).Split("}")
+            DatURL = {ListView2.Items(SortNumber).Text}
             ReDim bakURL(2)
-            bakURL = ListView2.Items(SortNumber + 1).ToString.Split("{")
-            bakURL = bakURL(1).Split("}")
+            bakURL = {ListView2.Items(SortNumber + 1).Text}
             ' The higher index is removed first, as in Up_Click.
             ListView2.Items.RemoveAt(SortNumber + 1)
             ListView2.Items.RemoveAt(SortNumber)
@@ -1151,13 +1146,11 @@ Public Class メインフォーム
             ReDim name1(2)
             ' The name is the feed row text followed by the article row text from the last clicked
             ' rows, not from the page shown. It includes any 未読 or NEW prefix.
-            name1 = ListView1.Items(bufFavolite).ToString.Split("{")
-            name1 = name1(1).Split("}")
+            name1 = {ListView1.Items(bufFavolite).Text}
             name2 = name1(0)
 
             ReDim name1(2)
-            name1 = ListView2.Items(bufFavolitelist1).ToString.Split("{")
-            name1 = name1(1).Split("}")
+            name1 = {ListView2.Items(bufFavolitelist1).Text}
 
             name2 = name1(0) & name2
 
