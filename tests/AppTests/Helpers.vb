@@ -90,11 +90,13 @@ Public Module UI
     ''' Closes the open windows. The main window's "app446" mutex is released first, as the end of
     ''' the program's process would, so that the next test's window may start.
     ''' </summary>
+    Public Sub Release(ByVal main As Form)
+        CType(GetType(RSS.メインフォーム).GetField("objMutex", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(main), Mutex).ReleaseMutex()
+    End Sub
+
     Public Sub Quit()
         For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse().ToArray()
-            If TypeOf f Is RSS.メインフォーム Then
-                CType(GetType(RSS.メインフォーム).GetField("objMutex", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Mutex).ReleaseMutex()
-            End If
+            If TypeOf f Is RSS.メインフォーム Then Release(f)
             f.Close()
         Next
     End Sub

@@ -112,4 +112,36 @@ Public Class MainWindowTests
     Private Function PressFileButton(ByVal text As String) As Action(Of Form)
         Return Sub(d) d.Controls.OfType(Of Button).First(Function(x) x.Text = text).PerformClick()
     End Function
+
+    <Fact>
+    Public Sub TheBrowserBarTogglesThePanesAndSetsTheAddressNavigatedTo()
+        UI.Run({a}, Sub()
+                        Dim f = Main()
+                        f.Button1.PerformClick()
+                        ' Setting 0 leaves each pane at its Panel1MinSize, on .NET as on Mono.
+                        Assert.Equal({25, 25, "簡易表示"}, {f.SplitContainer1.SplitterDistance, f.SplitContainer2.SplitterDistance, f.Button1.Text})
+                        f.Button1.PerformClick()
+                        Assert.Equal({159, 159, "フル表示"}, {f.SplitContainer1.SplitterDistance, f.SplitContainer2.SplitterDistance, f.Button1.Text})
+                        f.ComboBox1.SelectedIndex = 2
+                        Assert.Equal("http://www.google.co.jp", f.Label1.Text)
+                        f.ComboBox1.Text = "http://example.invalid/page"
+                        Raise(f.ComboBox1, "OnKeyPress", New KeyPressEventArgs(ChrW(Keys.Return)))
+                        Assert.Equal("http://example.invalid/page", f.Label1.Text)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub HelpOpensAndClosesWithItsButton()
+        UI.Run({a}, Sub()
+                        Dim f = Main()
+                        Dim help As Form = Nothing
+                        Dialogs(Sub(d)
+                                    help = d
+                                    CType(d, RSS.ヘルプ).OK_Button.PerformClick()
+                                End Sub)
+                        f.ヘルプToolStripMenuItem1.PerformClick()
+                        Assert.Equal(DialogResult.OK, help.DialogResult)
+                        Assert.False(help.Visible)
+                    End Sub)
+    End Sub
 End Class
