@@ -8,7 +8,7 @@ dotnet build tests/AppTests/AppTests.vbproj && dotnet build tests/WebTests/WebTe
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 passed=0 failed=0
 app=tests/AppTests/bin/Debug/net48/AppTests.dll
-# ExitTests runs alone, last of the desktop tests: Application.Exit ends Mono's browser engine.
+# ExitTests runs alone, last of the desktop tests: it leaves Mono's browser engine unusable.
 for run in "$app -noclass ExitTests" "$app -class ExitTests" tests/WebTests/bin/Debug/net48/WebTests.dll; do
     out=$(timeout 1200 xvfb-run -a -s "-screen 0 1024x768x24" mono "$runner" $run 2>&1)
     echo "$out"

@@ -70,7 +70,11 @@ Public Module UI
                                     failure = ex
                                 Finally
                                     Timer1.Dispose()
-                                    Quit()
+                                    Try
+                                        Quit()
+                                    Catch ex As Exception
+                                        If failure Is Nothing Then failure = ex
+                                    End Try
                                 End Try
                             End Sub)
         t.IsBackground = True

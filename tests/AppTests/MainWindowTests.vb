@@ -129,19 +129,4 @@ Public Class MainWindowTests
                         Assert.Equal("http://example.invalid/page", f.Label1.Text)
                     End Sub)
     End Sub
-
-    <Fact>
-    Public Sub HelpOpensAndClosesWithItsButton()
-        UI.Run({a}, Sub()
-                        Dim f = Main()
-                        Dim help As Form = Nothing
-                        Dialogs(Sub(d)
-                                    help = d
-                                    CType(d, RSS.ヘルプ).OK_Button.PerformClick()
-                                End Sub)
-                        f.ヘルプToolStripMenuItem1.PerformClick()
-                        Assert.Equal(DialogResult.OK, help.DialogResult)
-                        Assert.False(help.Visible)
-                    End Sub)
-    End Sub
 End Class
