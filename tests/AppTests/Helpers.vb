@@ -5,6 +5,7 @@
 Public Module UI
     Private answers As Queue(Of Action(Of Form))
     Private answered As Form
+    Private dialogsShown As List(Of Form)
     Private WithEvents Timer1 As Windows.Forms.Timer
     Private ReadOnly listener As HttpListener = StartServer()
     Public Pages As New Dictionary(Of String, String)
@@ -63,6 +64,7 @@ Public Module UI
         Dim t As New Threading.Thread(Sub()
                                 answers = New Queue(Of Action(Of Form))
                                 answered = Nothing
+                                dialogsShown = New List(Of Form)
                                 Timer1 = New Windows.Forms.Timer With {.Interval = 100}
                                 Try
                                     body()
@@ -90,15 +92,20 @@ Public Module UI
         Return My.Forms.メインフォーム
     End Function
 
-    ''' <summary>
-    ''' Closes the open windows. The main window's "app446" mutex is released first, as the end of
-    ''' the program's process would, so that the next test's window may start.
-    ''' </summary>
+    ''' <summary>Releases the main window's "app446" mutex, as the end of the program's process would.</summary>
     Public Sub Release(ByVal main As Form)
         CType(GetType(RSS.メインフォーム).GetField("objMutex", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(main), Mutex).ReleaseMutex()
     End Sub
 
+    ''' <summary>
+    ''' Disposes the dialogs answered and closes the open windows, releasing the mutex first so
+    ''' that the next test's main window may start.
+    ''' </summary>
     Public Sub Quit()
+        ' The program leaves its dialogs undisposed; Mono's finalizers would fail on them at unload.
+        For Each d As Form In dialogsShown
+            d.Dispose()
+        Next
         For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse().ToArray()
             If TypeOf f Is RSS.メインフォーム Then Release(f)
             f.Close()
@@ -121,6 +128,7 @@ Public Module UI
         Dim top As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
         If top Is Nothing OrElse top Is answered OrElse answers.Count = 0 Then Exit Sub
         answered = top
+        dialogsShown.Add(top)
         ' Run after this tick returns: a dialog opened by the handler needs the timer free.
         Dim handler As Action(Of Form) = answers.Dequeue()
         top.BeginInvoke(Sub() handler(top))
