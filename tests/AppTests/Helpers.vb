@@ -8,7 +8,7 @@ Public Module UI
     Private dialogsShown As List(Of Form)
     Private WithEvents Timer1 As Windows.Forms.Timer
     Private ReadOnly listener As HttpListener = StartServer()
-    Public Pages As New Dictionary(Of String, String)
+    Private ReadOnly Pages As New Dictionary(Of String, String)
 
     Private Function StartServer() As HttpListener
         Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
@@ -59,7 +59,7 @@ Public Module UI
         Dim dir As String = Path.Combine(Path.GetTempPath(), "rsstest-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)
         Directory.SetCurrentDirectory(dir)
-        If rssLines IsNot Nothing Then File.WriteAllLines("rss.dat", rssLines)
+        File.WriteAllLines("rss.dat", rssLines)
         Dim failure As Exception = Nothing
         Dim t As New Threading.Thread(Sub()
                                 answers = New Queue(Of Action(Of Form))
