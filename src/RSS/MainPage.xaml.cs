@@ -49,6 +49,8 @@ namespace Rss
 
         private void PhoneApplicationPage_Loaded(object sender, RoutedEventArgs e)
         {
+            // Loaded fires again on the way back from the Set page, so the list is refilled.
+            rsses.Clear();
             IsolatedStorageFile appStorage = IsolatedStorageFile.GetUserStoreForApplication();
             string filepath="setting.txt";
             if (appStorage.FileExists(filepath))
@@ -79,11 +81,11 @@ namespace Rss
 
         void client_DownloadStringCompleted(object sender, DownloadStringCompletedEventArgs e)
         {
+            // Cleared first, so a failed download shows the message and no earlier feed is parsed again.
+            xml = null;
             try
             {
-                // e.Result throws when the download failed or was cancelled. The xml field is
-                // shared by all downloads and is not cleared, so after any earlier success the
-                // message is not shown and the earlier text goes to GetRss again.
+                // e.Result throws when the download failed or was cancelled.
                 xml = e.Result;
             }
             catch

@@ -116,13 +116,14 @@ Public Class メインフォーム
                              ByVal charCode As String) _
                              As Boolean
         Dim stream As Stream
+        Dim webRes As System.Net.HttpWebResponse = Nothing
         Try
             'HTMLの取得
             '※必要ならプロキシの設定を行う
             Dim req As System.Net.WebRequest = System.Net.WebRequest.Create(Line)
             ' HttpWebRequest? (System.Net.HttpWebRequest 型)を取得するようにしておかないと
             ' プロキシクラス(Proxy) を利用して通信する時に機能しない場合がある。
-            Dim webRes As System.Net.HttpWebResponse = req.GetResponse()
+            webRes = req.GetResponse()
             stream = webRes.GetResponseStream()
             Dim reader As StreamReader = New StreamReader(stream, _
                             System.Text.Encoding.GetEncoding(charCode))
@@ -134,6 +135,7 @@ Public Class メインフォーム
 
             Return True
         Catch ex As Exception
+            If webRes IsNot Nothing Then webRes.Close()
             Return False
         End Try
     End Function
@@ -216,6 +218,7 @@ Public Class メインフォーム
         Dim xmlTNode As System.Xml.XmlNode
         Dim readline As String
         Dim reader As System.IO.StreamReader
+        Dim title_bak2 As String = ""
 
         For Each xmlCNode In xmlParentNode.ChildNodes
             tvwNode = New System.Windows.Forms.TreeNode(xmlCNode.Name)
@@ -269,6 +272,7 @@ Public Class メインフォーム
                     End If
 
                     If flg_date1 = 1 Then
+                        title_bak2 = title_bak
                         ' ISO style value such as "YYYY-MM-DDThh:mm:ss+09:00". Splitting at "T",
                         ' "-", "+" and ":" leaves dcdate as year, month and day, and dcdate2 as
                         ' hour, minute and second. Only a "+" offset is cut off; a "Z" or "-"
@@ -277,8 +281,6 @@ Public Class メインフォーム
                         dcdate2 = dcdate(1).Split("+")
                         dcdate = dcdate(0).Split("-")
                         dcdate2 = dcdate2(0).Split(":")
-                        Dim title_bak2 As String
-                        title_bak2 = title_bak
 
                         ' The first row added, while the list is still empty, gets no 未読 or NEW
                         ' prefix and no date. Read rows get four full-width spaces in place of a
@@ -314,6 +316,7 @@ Public Class メインフォーム
                     End If
 
                     If flg_date2 = 1 Then
+                        title_bak2 = title_bak
                         ' RFC 822 value such as "Ddd, DD Mon YYYY hh:mm:ss +zzzz". Split on single
                         ' spaces, dcdate(1) is the day, dcdate(2) the month name and dcdate(3) the
                         ' year, with the time in dcdate(4). Any extra space shifts these indexes.
@@ -348,8 +351,6 @@ Public Class メインフォーム
                                 dcdate(2) = "12"
                         End Select
 
-                        Dim title_bak2 As String
-                        title_bak2 = title_bak
                         If readFlg_ = 1 Or ListView1.Items.Count.ToString = "0" Then
                             title_bak = "　　　　" & title_bak
                         Else
@@ -390,7 +391,8 @@ Public Class メインフォーム
                     End If
 
                     ' A title still pending when the next title element arrives had no date
-                    ' element. It is added here with an empty date column so it is not lost.
+                    ' element it could read. It is added here with an empty date column so it is
+                    ' not lost.
                     If title_bak <> "" And xmlTNode.Name = "title" Then
                         If readFlg_ = 1 Or ListView1.Items.Count.ToString = "0" Then
                             title_bak = "　　　　" & title_bak
@@ -411,7 +413,13 @@ Public Class メインフォーム
 
                 End If
             Catch ex As Exception
-
+                ' A date in another form (a date alone, say) leaves the entry's title pending,
+                ' without its prefixes, so the next title adds it with an empty date column.
+                If flg_date1 = 1 Or flg_date2 = 1 Then
+                    title_bak = title_bak2
+                    flg_date1 = 0
+                    flg_date2 = 0
+                End If
             End Try
             Call KiziDataAdd(xmlCNode, tvwNode)
         Next
@@ -457,6 +465,10 @@ Public Class メインフォーム
                 cnt = cnt + 1
 
                 Call RssTitleAdd_main(readline_bak)
+                ' A feed that gave no row is listed by its address, so rows stay paired with RssUrl.
+                If ListView2.Items.Count < cnt Then
+                    ListView2.Items.Add(readline_bak)
+                End If
             End If
 
         Loop
@@ -646,6 +658,10 @@ Public Class メインフォーム
                 i = i + 1
 
                 Call RssTitleAdd_main(readline_bak)
+                ' A feed that gave no row is listed by its address, so rows stay paired with RssUrl.
+                If ListView2.Items.Count < i Then
+                    ListView2.Items.Add(readline_bak)
+                End If
             End If
 
         Loop
@@ -661,9 +677,12 @@ Public Class メインフォーム
     End Sub
 
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        ToolStripStatusLabel1.Text = "webサイトにアクセスしています"
-        WebBrowser1.Navigate(KiziUrl(menu_List_ClickNo))
-        ToolStripStatusLabel1.Text = ""
+        ' The controls belong to the UI thread, so the work is handed to it.
+        Me.Invoke(New MethodInvoker(Sub()
+                                        ToolStripStatusLabel1.Text = "webサイトにアクセスしています"
+                                        WebBrowser1.Navigate(KiziUrl(menu_List_ClickNo))
+                                        ToolStripStatusLabel1.Text = ""
+                                    End Sub))
 
     End Sub
 
@@ -858,10 +877,10 @@ Public Class メインフォーム
     ''' <summary>
     ''' Rewrites bakUrl without blank lines. Kuuhaku is shared with kuuhaku_sakujo_rss and the write
     ''' pass stops at the first empty slot, so it is cleared first to keep lines from the other file
-    ''' out. It holds at most 501 lines.
+    ''' out.
     ''' </summary>
     Sub kuuhaku_sakujo_bakUrl()
-        Array.Clear(Kuuhaku, 0, 499)
+        Array.Clear(Kuuhaku, 0, Kuuhaku.Length)
         failReadRoop()
         failWriteRoop()
     End Sub
@@ -885,6 +904,8 @@ Public Class メインフォーム
             If readline <> "" Then
                 Kuuhaku(KuuhakuCnt) = readline
                 KuuhakuCnt = KuuhakuCnt + 1
+                ' The array grows as the file does, keeping an empty slot after the last line.
+                If KuuhakuCnt > UBound(Kuuhaku) Then ReDim Preserve Kuuhaku(KuuhakuCnt * 2)
             End If
         End While
 
@@ -912,7 +933,7 @@ Public Class メインフォーム
     ''' Same blank-line pass as kuuhaku_sakujo_bakUrl, applied to rss.dat.
     ''' </summary>
     Sub kuuhaku_sakujo_rss()
-        Array.Clear(Kuuhaku, 0, 499)
+        Array.Clear(Kuuhaku, 0, Kuuhaku.Length)
         failReadRoop_rss()
         failWriteRoop_rss()
     End Sub
@@ -936,6 +957,8 @@ Public Class メインフォーム
             If readline <> "" Then
                 Kuuhaku(KuuhakuCnt) = readline
                 KuuhakuCnt = KuuhakuCnt + 1
+                ' The array grows as the file does, keeping an empty slot after the last line.
+                If KuuhakuCnt > UBound(Kuuhaku) Then ReDim Preserve Kuuhaku(KuuhakuCnt * 2)
             End If
         End While
 
@@ -1138,8 +1161,7 @@ Public Class メインフォーム
 
         Try
             Dim sw As System.IO.StreamWriter
-            Dim sw2 As System.IO.StreamWriter = _
-                System.IO.File.AppendText(Directory.GetCurrentDirectory() & "\Favolite_name.dat")
+            Dim sw2 As System.IO.StreamWriter
 
             Dim name1() As String
             Dim name2 As String
@@ -1154,6 +1176,8 @@ Public Class メインフォーム
 
             name2 = name1(0) & name2
 
+            ' Opened once the name is made, so a row index out of range leaves no writer open.
+            sw2 = System.IO.File.AppendText(Directory.GetCurrentDirectory() & "\Favolite_name.dat")
             sw2.WriteLine(name2)
             sw2.Close()
 

@@ -41,14 +41,42 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub AnEntryWhoseDateCannotBeReadKeepsItsRowPairedWithItsLink()
+        Dim x As String = Serve("x.xml", Rss2("Feed X", "Odd", "2026-09-01", "Two", "Tue, 01 Sep 2026 01:02:03 +0900"))
+        Dim y As String = Serve("y.xml", "<?xml version=""1.0""?><rdf:RDF xmlns:rdf=""http://www.w3.org/1999/02/22-rdf-syntax-ns#"" xmlns=""http://purl.org/rss/1.0/"" xmlns:dc=""http://purl.org/dc/elements/1.1/""><channel><title>Feed Y</title><link>http://example.invalid/y</link></channel><item><title>Odd</title><link>http://example.invalid/Odd</link><dc:date>2026-01-01</dc:date></item><item><title>Three</title><link>http://example.invalid/3</link><dc:date>2026-01-02T03:04:05+09:00</dc:date></item></rdf:RDF>")
+        UI.Run({x, y}, Sub()
+                           Dim f = Main()
+                           ClickFeed(f, 0)
+                           Assert.Equal({"　　　　Feed X|", "未読　Odd|", "未読　Two|2026年9月01日　01時02分03秒"}, Articles(f))
+                           f.ListView1.Items(2).Selected = True
+                           Raise(f.ListView1, "OnClick")
+                           Assert.Equal("http://example.invalid/Two", f.Label1.Text)
+                           f.ListView2.Items(0).Selected = False
+                           ClickFeed(f, 1)
+                           Assert.Equal({"　　　　Feed Y|", "未読　Odd|", "未読　Three|2026年01月02日　03時04分05秒"}, Articles(f))
+                       End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ClickingAnArticleRecordsItOnceShowsItsAddressAndMarksItRead()
         UI.Run({a}, Sub()
                         Dim f = Main()
                         ClickFeed(f, 0)
+                        ' The page is opened through the worker; controls used from its thread fail this
+                        ' check. A handler added after the program's runs only when that one returned.
+                        Control.CheckForIllegalCrossThreadCalls = True
+                        Dim done As Boolean = False
+                        AddHandler f.BackgroundWorker1.DoWork, Sub(s, e) done = True
                         For i As Integer = 1 To 2
                             f.ListView1.Items(2).Selected = True
                             Raise(f.ListView1, "OnClick")
                         Next
+                        Dim wait As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
+                        Do Until done OrElse wait.Elapsed.TotalSeconds > 10
+                            Application.DoEvents()
+                        Loop
+                        Control.CheckForIllegalCrossThreadCalls = False
+                        Assert.True(done)
                         Assert.Equal("http://example.invalid/Two", f.Label1.Text)
                         Assert.Equal({"http://example.invalid/Two"}, File.ReadAllLines("bakUrl"))
                         Assert.Equal("　　　　Two", f.ListView1.Items(2).Text)

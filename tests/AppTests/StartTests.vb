@@ -18,4 +18,31 @@ Public Class StartTests
                            End Sub)
         Assert.Equal({"Feed A", "Feed B"}, listed)
     End Sub
+
+    <Fact>
+    Public Sub AFeedThatCannotBeReadIsListedByItsAddressSoLaterRowsOpenTheirOwnFeeds()
+        Dim a As String = Serve("a.xml", Rss2("Feed A", "One", "Tue, 01 Sep 2026 01:02:03 +0900"))
+        Dim c As String = Serve("c.xml", Rss2("Feed C"))
+        Dim missing As String = a.Replace("a.xml", "missing.xml")
+        UI.Run({c, missing, a}, Sub()
+                                    Dim f = Main()
+                                    Assert.Equal({"Feed C", missing, "Feed A"}, Rows(f.ListView2))
+                                    f.ListView2.Items(2).Selected = True
+                                    Raise(f.ListView2, "OnClick")
+                                    Assert.Equal({"　　　　Feed A", "未読　One"}, Rows(f.ListView1))
+                                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StartKeepsAHistoryOfMoreThan501OpenedArticles()
+        Dim a As String = Serve("a.xml", Rss2("Feed A"))
+        For Each count As Integer In {501, 502}
+            Dim history As String() = Enumerable.Range(1, count).Select(Function(i) "http://example.invalid/" & i).ToArray()
+            UI.Run({a}, Sub()
+                            File.WriteAllLines("bakUrl", history)
+                            Assert.Equal({"Feed A"}, Rows(Main().ListView2))
+                            Assert.Equal(history, File.ReadAllLines("bakUrl"))
+                        End Sub)
+        Next
+    End Sub
 End Class

@@ -1,4 +1,5 @@
 using System;
+using System.Globalization;
 using System.IO;
 using System.Linq;
 using System.Xml.Linq;
@@ -29,6 +30,9 @@ namespace Rss.Tests
             Assert.Equal("http://127.0.0.1/rss", (string)channel.Element("link"));
             Assert.Equal(Enumerable.Range(1, 4).Select(i => "http://127.0.0.1/news/ArticleName" + i),
                 channel.Elements("item").Select(item => (string)item.Element("link")));
+            // RSS 2.0 readers take an item's date from pubDate, in the RFC 822 form.
+            foreach (XElement item in channel.Elements("item"))
+                Assert.True(DateTime.TryParseExact((string)item.Element("pubDate"), "r", CultureInfo.InvariantCulture, DateTimeStyles.None, out _));
         }
 
         [Fact]

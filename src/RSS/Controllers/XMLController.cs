@@ -32,7 +32,7 @@ namespace Rss.Controllers
                         new XElement("title", item.title),
                         new XElement("description", item.description),
                         new XElement("link", item.link),
-                        new XElement("Date", item.Date)))));
+                        new XElement("pubDate", item.Date?.ToUniversalTime().ToString("r"))))));
             // XDocument.ToString leaves out the XDeclaration, so the response body starts at the
             // rss element.
             return Content(xmlFeed.ToString(), "text/xml");
