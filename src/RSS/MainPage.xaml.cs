@@ -90,8 +90,7 @@ namespace Rss
             }
             catch
             {
-                if (xml == null)
-                    MessageBox.Show("网络连接失败,请稍后再试！");
+                MessageBox.Show("网络连接失败,请稍后再试！");
             }
             if(xml!=null)
                 GetRss(xml);
