@@ -140,6 +140,12 @@ Public Module UI
         target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, New Object() {If(args, EventArgs.Empty)})
     End Sub
 
+    ''' <summary>Selects and clicks a row of the feed list.</summary>
+    Public Sub ClickFeed(ByVal f As RSS.メインフォーム, ByVal row As Integer)
+        f.ListView2.Items(row).Selected = True
+        Raise(f.ListView2, "OnClick")
+    End Sub
+
     Public Function Rows(ByVal list As ListView) As String()
         Return list.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
     End Function

@@ -9,11 +9,6 @@ Public Class MainWindowTests
         Return f.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "|" & i.SubItems(1).Text).ToArray()
     End Function
 
-    Private Sub ClickFeed(ByVal f As RSS.メインフォーム, ByVal row As Integer)
-        f.ListView2.Items(row).Selected = True
-        Raise(f.ListView2, "OnClick")
-    End Sub
-
     <Fact>
     Public Sub ClickingAnRss2FeedListsItsArticlesWithPrefixesAndCount()
         UI.Run({a}, Sub()

@@ -27,8 +27,7 @@ Public Class StartTests
         UI.Run({c, missing, a}, Sub()
                                     Dim f = Main()
                                     Assert.Equal({"Feed C", missing, "Feed A"}, Rows(f.ListView2))
-                                    f.ListView2.Items(2).Selected = True
-                                    Raise(f.ListView2, "OnClick")
+                                    ClickFeed(f, 2)
                                     Assert.Equal({"　　　　Feed A", "未読　One"}, Rows(f.ListView1))
                                 End Sub)
     End Sub
