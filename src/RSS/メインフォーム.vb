@@ -596,12 +596,11 @@ Public Class メインフォーム
 
 
     'フォームクローズ時の処理
-    Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub メインフォーム_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         'Mutex解放
         objMutex.Close()
     End Sub
-    'Form1.Load
-    Private Sub ListView2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub メインフォーム_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         'Mutex定義(イニシャルオーナーをFalse、名前をapp446に設定)
         objMutex = New Threading.Mutex(False, "app446")
 
