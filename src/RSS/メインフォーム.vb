@@ -285,7 +285,7 @@ Public Class メインフォーム
                         ' The first row added, while the list is still empty, gets no 未読 or NEW
                         ' prefix and no date. Read rows get four full-width spaces in place of a
                         ' prefix.
-                        If readFlg_ = 1 Or ListView1.Items.Count.ToString = "0" Then
+                        If readFlg_ = 1 Or ListView1.Items.Count = 0 Then
                             title_bak = "　　　　" & title_bak
                         Else
                             title_bak = "未読　" & title_bak
@@ -294,17 +294,17 @@ Public Class メインフォーム
 
                         Dim dt_start As DateTime = DateTime.Now
                         Dim dt As DateTime = New DateTime(dcdate(0), dcdate(1), dcdate(2))
-                        If dt_start.Subtract(dt).Days <= 7 And ListView1.Items.Count.ToString <> "0" Then
+                        If dt_start.Subtract(dt).Days <= 7 And ListView1.Items.Count <> 0 Then
                             Dim title_bak6 As String
                             title_bak6 = title_bak
                             title_bak = "NEW　" & title_bak2
                             If readFlg_ = 1 Then
-                                title_bak = "" & title_bak6
+                                title_bak = title_bak6
                             End If
                         End If
 
                         Dim buf_title6 As New ListViewItem(title_bak)
-                        If ListView1.Items.Count.ToString <> "0" Then
+                        If ListView1.Items.Count <> 0 Then
                             buf_title6.SubItems.Add(dcdate(0) & "年" & dcdate(1) & "月" & dcdate(2) & "日　" & dcdate2(0) & "時" & dcdate2(1) & "分" & dcdate2(2) & "秒")
                         Else
                             buf_title6.SubItems.Add("")
@@ -351,7 +351,7 @@ Public Class メインフォーム
                                 dcdate(2) = "12"
                         End Select
 
-                        If readFlg_ = 1 Or ListView1.Items.Count.ToString = "0" Then
+                        If readFlg_ = 1 Or ListView1.Items.Count = 0 Then
                             title_bak = "　　　　" & title_bak
                         Else
                             title_bak = "未読　" & title_bak
@@ -359,17 +359,17 @@ Public Class メインフォーム
 
                         Dim dt_start As DateTime = DateTime.Now
                         Dim dt As DateTime = New DateTime(dcdate(3), dcdate(2), dcdate(1))
-                        If dt_start.Subtract(dt).Days <= 7 And ListView1.Items.Count.ToString <> "0" Then
+                        If dt_start.Subtract(dt).Days <= 7 And ListView1.Items.Count <> 0 Then
                             Dim title_bak6 As String
                             title_bak6 = title_bak
                             title_bak = "NEW　" & title_bak2
                             If readFlg_ = 1 Then
-                                title_bak = "" & title_bak6
+                                title_bak = title_bak6
                             End If
                         End If
 
                         Dim buf_title6 As New ListViewItem(title_bak)
-                        If ListView1.Items.Count.ToString <> "0" Then
+                        If ListView1.Items.Count <> 0 Then
                             buf_title6.SubItems.Add(dcdate(3) & "年" & dcdate(2) & "月" & dcdate(1) & "日　" & dcdate2(0) & "時" & dcdate2(1) & "分" & dcdate2(2) & "秒")
                         Else
                             buf_title6.SubItems.Add("")
@@ -394,7 +394,7 @@ Public Class メインフォーム
                     ' element it could read. It is added here with an empty date column so it is
                     ' not lost.
                     If title_bak <> "" And xmlTNode.Name = "title" Then
-                        If readFlg_ = 1 Or ListView1.Items.Count.ToString = "0" Then
+                        If readFlg_ = 1 Or ListView1.Items.Count = 0 Then
                             title_bak = "　　　　" & title_bak
                             Dim buf_title6 As New ListViewItem(title_bak)
                             buf_title6.SubItems.Add("")
@@ -793,7 +793,7 @@ Public Class メインフォーム
     ''' the same change here.
     ''' </summary>
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
-        Select Case Val(ComboBox1.SelectedIndex.ToString)
+        Select Case ComboBox1.SelectedIndex
             Case 0
                 Label1.Text = "http://www.yahoo.co.jp"
                 WebBrowser1.Navigate("http://www.yahoo.co.jp")
@@ -1065,9 +1065,8 @@ Public Class メインフォーム
         End Try
         Dim DatURL() As String
         Dim bakURL() As String
-        ' Count is compared as text with an Integer, which Visual Basic converts; with 5 rows,
-        ' index 4 is the last.
-        If ListView2.Items.Count.ToString = SortNumber + 1 Then
+        ' With 5 rows, index 4 is the last.
+        If ListView2.Items.Count = SortNumber + 1 Then
             MessageBox.Show("一番下のデータのため並べ替え処理を続行できません")
         Else
             Buffer = RssUrl(SortNumber)
