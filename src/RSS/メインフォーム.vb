@@ -1014,8 +1014,8 @@ Public Class メインフォーム
             MessageBox.Show("並べ替え対象のRSSが選択されていません")
             Exit Sub
         End Try
-        Dim DatURL() As String
-        Dim bakURL() As String
+        Dim selectedText As String
+        Dim neighbourText As String
         If SortNumber = 0 Then
             MessageBox.Show("一番目のデータのため並べ替え処理を続行できません")
         Else
@@ -1039,18 +1039,16 @@ Public Class メインフォーム
                 MessageBox.Show("並べ替え時にエラーが発生しました", "書込エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
-            ReDim DatURL(2)
             ' The row text is read from Text: ListViewItem.ToString is "ListViewItem: {News}" on
             ' .NET but "ListViewItem: News" on Mono.
-            DatURL = {ListView2.Items(SortNumber).Text}
-            ReDim bakURL(2)
-            bakURL = {ListView2.Items(SortNumber - 1).Text}
+            selectedText = ListView2.Items(SortNumber).Text
+            neighbourText = ListView2.Items(SortNumber - 1).Text
             ' The higher index is removed first so the lower index still points at the intended
             ' row; the lower insert goes first for the same reason.
             ListView2.Items.RemoveAt(SortNumber)
             ListView2.Items.RemoveAt(SortNumber - 1)
-            ListView2.Items.Insert(SortNumber - 1, DatURL(0))
-            ListView2.Items.Insert(SortNumber, bakURL(0))
+            ListView2.Items.Insert(SortNumber - 1, selectedText)
+            ListView2.Items.Insert(SortNumber, neighbourText)
         End If
     End Sub
 
@@ -1063,8 +1061,8 @@ Public Class メインフォーム
             MessageBox.Show("並べ替え対象のRSSが選択されていません")
             Exit Sub
         End Try
-        Dim DatURL() As String
-        Dim bakURL() As String
+        Dim selectedText As String
+        Dim neighbourText As String
         ' With 5 rows, index 4 is the last.
         If ListView2.Items.Count = SortNumber + 1 Then
             MessageBox.Show("一番下のデータのため並べ替え処理を続行できません")
@@ -1088,15 +1086,13 @@ Public Class メインフォーム
                 MessageBox.Show("並べ替え時にエラーが発生しました", "書込エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
-            ReDim DatURL(2)
-            DatURL = {ListView2.Items(SortNumber).Text}
-            ReDim bakURL(2)
-            bakURL = {ListView2.Items(SortNumber + 1).Text}
+            selectedText = ListView2.Items(SortNumber).Text
+            neighbourText = ListView2.Items(SortNumber + 1).Text
             ' The higher index is removed first, as in Up_Click.
             ListView2.Items.RemoveAt(SortNumber + 1)
             ListView2.Items.RemoveAt(SortNumber)
-            ListView2.Items.Insert(SortNumber, bakURL(0))
-            ListView2.Items.Insert(SortNumber + 1, DatURL(0))
+            ListView2.Items.Insert(SortNumber, neighbourText)
+            ListView2.Items.Insert(SortNumber + 1, selectedText)
         End If
     End Sub
 
@@ -1161,22 +1157,15 @@ Public Class メインフォーム
             Dim sw As System.IO.StreamWriter
             Dim sw2 As System.IO.StreamWriter
 
-            Dim name1() As String
-            Dim name2 As String
-            ReDim name1(2)
+            Dim name As String
             ' The name is the feed row text followed by the article row text from the last clicked
             ' rows, not from the page shown. It includes any 未読 or NEW prefix.
-            name1 = {ListView1.Items(bufFavolite).Text}
-            name2 = name1(0)
-
-            ReDim name1(2)
-            name1 = {ListView2.Items(bufFavolitelist1).Text}
-
-            name2 = name1(0) & name2
+            name = ListView1.Items(bufFavolite).Text
+            name = ListView2.Items(bufFavolitelist1).Text & name
 
             ' Opened once the name is made, so a row index out of range leaves no writer open.
             sw2 = System.IO.File.AppendText(Directory.GetCurrentDirectory() & "\Favolite_name.dat")
-            sw2.WriteLine(name2)
+            sw2.WriteLine(name)
             sw2.Close()
 
             sw = System.IO.File.AppendText(Directory.GetCurrentDirectory() & "\Favolite.dat")
