@@ -64,21 +64,21 @@ namespace Rss.Controllers
             Article a3 = new Article { description = "توضیحات خلاصه مطلب", ArticleName = "ArticleName3", Date = DateTime.Now, Id = 3 };
             Article a4 = new Article { description = "توضیحات خلاصه مطلب", ArticleName = "ArticleName4", Date = DateTime.Now, Id = 4 };
 
-            List<Article> notes = new List<Article>();
-            notes.Add(a1);
-            notes.Add(a2);
-            notes.Add(a3);
-            notes.Add(a4);
+            List<Article> articles = new List<Article>();
+            articles.Add(a1);
+            articles.Add(a2);
+            articles.Add(a3);
+            articles.Add(a4);
 
-            List<ArticleToXML> executingProducts =
-              notes.Select(p => new ArticleToXML
+            List<ArticleToXML> items =
+              articles.Select(p => new ArticleToXML
               {
                   description = p.description,
                   link = "http://" + Request.Url.Host + "/news/" + p.ArticleName,
                   Date = p.Date,
                   title = p.ArticleTitle
               }).ToList();
-            return (executingProducts);
+            return items;
         }
 
         public IEnumerable<ArticleToXML> GetLinks()
@@ -88,20 +88,20 @@ namespace Rss.Controllers
             Article a3 = new Article { description = "توضیحات خلاصه مطلب", ArticleName = "ArticleName3", Date = DateTime.Now, Id = 3 };
             Article a4 = new Article { description = "توضیحات خلاصه مطلب", ArticleName = "ArticleName4", Date = DateTime.Now, Id = 4 };
 
-            List<Article> notes = new List<Article>();
-            notes.Add(a1);
-            notes.Add(a2);
-            notes.Add(a3);
-            notes.Add(a4);
+            List<Article> articles = new List<Article>();
+            articles.Add(a1);
+            articles.Add(a2);
+            articles.Add(a3);
+            articles.Add(a4);
 
             // Only link is set because the sitemap reads nothing else; it must keep the RSS link
             // format so both documents point at the same pages.
-            List<ArticleToXML> executingProducts =
-              notes.Select(p => new ArticleToXML
+            List<ArticleToXML> items =
+              articles.Select(p => new ArticleToXML
               {
                   link = "http://" + Request.Url.Host + "/news/" + p.ArticleName
               }).ToList();
-            return (executingProducts);
+            return items;
         }
     }
 }
