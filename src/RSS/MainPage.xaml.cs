@@ -128,16 +128,16 @@ namespace Rss
             // FindName searches this item's template namescope, so it returns this headline's
             // Description rather than another item's.
             StackPanel sp3 = (StackPanel)sp2.FindName("Description");
-            if (((StackPanel)sp3).Visibility == Visibility.Visible)
+            if (sp3.Visibility == Visibility.Visible)
             {
-                ((StackPanel)sp3).Visibility = Visibility.Collapsed;
+                sp3.Visibility = Visibility.Collapsed;
                 // The icon shows the state: the download icon means collapsed and the upload icon
                 // means expanded. It must match the template's initial Source.
                 img.Source = new BitmapImage(new Uri("/Images/appbar.download.rest.png", UriKind.Relative));
             }
             else
             {
-                ((StackPanel)sp3).Visibility = Visibility.Visible;
+                sp3.Visibility = Visibility.Visible;
                 img.Source = new BitmapImage(new Uri("/Images/appbar.upload.rest.png", UriKind.Relative));
             }
         }

@@ -63,7 +63,7 @@ namespace Rss
                 {
                     if (checkboxes[c].IsChecked == true)
                     {
-                       sw.WriteLine((c + 1));
+                       sw.WriteLine(c + 1);
                     }
                 }
                 MessageBox.Show("编辑成功");
