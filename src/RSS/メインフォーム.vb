@@ -487,7 +487,7 @@ Public Class メインフォーム
     ''' </summary>
     Private Sub ListView1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView1.Click
         Dim readFlg As Integer
-        Dim buf_favolite As System.IO.StreamReader
+        Dim reader As System.IO.StreamReader
         Try
             ' BackgroundWorker1_DoWork reads menu_List_ClickNo, so it must be set before
             ' RunWorkerAsync. View1Reload clears the selection but not this field.
@@ -497,12 +497,12 @@ Public Class メインフォーム
             If System.IO.File.Exists(Directory.GetCurrentDirectory() & "\bakUrl") = False Then
                 Exit Sub
             End If
-            buf_favolite = New System.IO.StreamReader(Directory.GetCurrentDirectory() & "\bakUrl", System.Text.Encoding.Default)
+            reader = New System.IO.StreamReader(Directory.GetCurrentDirectory() & "\bakUrl", System.Text.Encoding.Default)
             readFlg = 0
             ' Stops at the first match or at end of file; unlike the scan in KiziDataAdd, blank
             ' lines do not end it.
             While True
-                Dim strValue As String = buf_favolite.ReadLine
+                Dim strValue As String = reader.ReadLine
                 If KiziUrl(menu_List_ClickNo) = strValue Then
                     readFlg = 1
                     Exit While
@@ -511,7 +511,7 @@ Public Class メインフォーム
                     Exit While
                 End If
             End While
-            buf_favolite.Close()
+            reader.Close()
             If Not readFlg = 1 Then
                 Dim sw As System.IO.StreamWriter = _
                     System.IO.File.AppendText(Directory.GetCurrentDirectory() & "\bakUrl")
@@ -1179,8 +1179,8 @@ Public Class メインフォーム
         End Try
     End Sub
     Private Sub お気に入りToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles お気に入りToolStripMenuItem.Click
-        Dim del As New お気に入り
-        del.ShowDialog()
+        Dim fav As New お気に入り
+        fav.ShowDialog()
     End Sub
 End Class
 End Namespace
