@@ -1157,11 +1157,9 @@ Public Class メインフォーム
             Dim sw As System.IO.StreamWriter
             Dim sw2 As System.IO.StreamWriter
 
-            Dim name As String
             ' The name is the feed row text followed by the article row text from the last clicked
             ' rows, not from the page shown. It includes any 未読 or NEW prefix.
-            name = ListView1.Items(bufFavolite).Text
-            name = ListView2.Items(bufFavolitelist1).Text & name
+            Dim name As String = ListView2.Items(bufFavolitelist1).Text & ListView1.Items(bufFavolite).Text
 
             ' Opened once the name is made, so a row index out of range leaves no writer open.
             sw2 = System.IO.File.AppendText(Directory.GetCurrentDirectory() & "\Favolite_name.dat")
